@@ -52,11 +52,6 @@ Public Class Form1
            .EnableRaisingEvents = True,
            .SynchronizingObject = Me
        }
-        proc.Start()
-        proc.BeginErrorReadLine()
-        proc.BeginOutputReadLine()
-        CurrentProcessID = proc.Id
-
         AddHandler proc.OutputDataReceived, Sub(sender As Object, e As DataReceivedEventArgs)
                                                 ' Data is Nothing once a stream has ended, so
                                                 ' skipping it keeps a trailing blank line out of the
@@ -112,6 +107,11 @@ Public Class Form1
 
                                     End If
                                 End Sub
+
+        proc.Start()
+        proc.BeginErrorReadLine()
+        proc.BeginOutputReadLine()
+        CurrentProcessID = proc.Id
     End Sub
 
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
@@ -146,11 +146,6 @@ Public Class Form1
            .EnableRaisingEvents = True,
            .SynchronizingObject = Me
        }
-        proc.Start()
-        proc.BeginErrorReadLine()
-        proc.BeginOutputReadLine()
-        CurrentProcessID = proc.Id
-
         AddHandler proc.OutputDataReceived, Sub(sender As Object, e As DataReceivedEventArgs)
                                                 If e.Data IsNot Nothing Then
                                                     Me.BeginInvoke(New MethodInvoker(Sub()
@@ -188,6 +183,11 @@ Public Class Form1
 
                                     End If
                                 End Sub
+
+        proc.Start()
+        proc.BeginErrorReadLine()
+        proc.BeginOutputReadLine()
+        CurrentProcessID = proc.Id
     End Sub
     Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
         PictureBox2.Visible = True
@@ -219,11 +219,6 @@ Public Class Form1
            .EnableRaisingEvents = True,
            .SynchronizingObject = Me
        }
-        proc.Start()
-        proc.BeginErrorReadLine()
-        proc.BeginOutputReadLine()
-        CurrentProcessID = proc.Id
-
         AddHandler proc.OutputDataReceived, Sub(sender As Object, e As DataReceivedEventArgs)
                                                 If e.Data IsNot Nothing Then
                                                     Me.BeginInvoke(New MethodInvoker(Sub()
@@ -261,6 +256,11 @@ Public Class Form1
 
                                     End If
                                 End Sub
+
+        proc.Start()
+        proc.BeginErrorReadLine()
+        proc.BeginOutputReadLine()
+        CurrentProcessID = proc.Id
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -296,11 +296,6 @@ Public Class Form1
            .EnableRaisingEvents = True,
            .SynchronizingObject = Me
        }
-        proc.Start()
-        proc.BeginErrorReadLine()
-        proc.BeginOutputReadLine()
-        CurrentProcessID = proc.Id
-
         AddHandler proc.OutputDataReceived, Sub(sender As Object, e As DataReceivedEventArgs)
                                                 If e.Data IsNot Nothing Then
                                                     Me.BeginInvoke(New MethodInvoker(Sub()
@@ -338,6 +333,11 @@ Public Class Form1
 
                                     End If
                                 End Sub
+
+        proc.Start()
+        proc.BeginErrorReadLine()
+        proc.BeginOutputReadLine()
+        CurrentProcessID = proc.Id
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -445,11 +445,6 @@ Public Class Form1
             .EnableRaisingEvents = True,
             .SynchronizingObject = Me
         }
-        proc.Start()
-        proc.BeginErrorReadLine()
-        proc.BeginOutputReadLine()
-        CurrentProcessID = proc.Id
-
         AddHandler proc.OutputDataReceived, Sub(sender As Object, e As DataReceivedEventArgs)
                                                 If e.Data IsNot Nothing Then
                                                     Me.BeginInvoke(New MethodInvoker(Sub()
@@ -487,5 +482,10 @@ Public Class Form1
 
                                     End If
                                 End Sub
+
+        proc.Start()
+        proc.BeginErrorReadLine()
+        proc.BeginOutputReadLine()
+        CurrentProcessID = proc.Id
     End Sub
 End Class
