@@ -415,7 +415,9 @@ Public Class Form1
     End Sub
 
     Private Sub InstallPIPReqsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstallPIPReqsToolStripMenuItem.Click
-        ' The same lock as the buttons. The menu item itself is not disabled here.
+        ' The same lock as the buttons. The menu item itself is not disabled, so it starts nothing
+        ' while the lock is held.
+        If Not Button1.Enabled Then Exit Sub
         PictureBox2.Visible = True
         Button1.Enabled = False
         Button2.Enabled = False
