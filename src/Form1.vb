@@ -81,6 +81,13 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
+                                    ' Exited can come before the last output lines are read, and
+                                    ' Close drops those. WaitForExit() waits for both streams to
+                                    ' end; it runs aside, as their lines are raised on this thread.
+                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
+                                    Do Until drained.Wait(10)
+                                        Application.DoEvents()
+                                    Loop
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -167,6 +174,10 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
+                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
+                                    Do Until drained.Wait(10)
+                                        Application.DoEvents()
+                                    Loop
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -240,6 +251,10 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
+                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
+                                    Do Until drained.Wait(10)
+                                        Application.DoEvents()
+                                    Loop
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -317,6 +332,10 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
+                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
+                                    Do Until drained.Wait(10)
+                                        Application.DoEvents()
+                                    Loop
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -468,6 +487,10 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
+                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
+                                    Do Until drained.Wait(10)
+                                        Application.DoEvents()
+                                    Loop
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()

@@ -56,6 +56,7 @@ Public Class Form1Tests
             Assert.True(WaitFor(Function() form.Button1.Enabled), job.Item2 & " never finished")
             Assert.Contains("magic.bat: step " & job.Item2, form.RichTextBox1.Text)
             Assert.Contains("magic.bat: " & job.Item2 & " done", form.RichTextBox1.Text)
+            Assert.Contains("magic.bat: " & job.Item2 & " line 20", form.RichTextBox1.Text)
             Assert.Single(form.RichTextBox1.Lines, Function(l) l.StartsWith("magic.bat: step "))
             Assert.All(buttons, Sub(b) Assert.True(b.Enabled))
             Assert.False(form.PictureBox2.Visible)
