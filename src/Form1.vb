@@ -81,13 +81,7 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
-                                    ' Exited can come before the last output lines are read, and
-                                    ' Close drops those. WaitForExit() waits for both streams to
-                                    ' end; it runs aside, as their lines are raised on this thread.
-                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
-                                    Do Until drained.Wait(10)
-                                        Application.DoEvents()
-                                    Loop
+                                    WaitForOutputToEnd(proc)
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -119,6 +113,17 @@ Public Class Form1
         proc.BeginErrorReadLine()
         proc.BeginOutputReadLine()
         CurrentProcessID = proc.Id
+    End Sub
+
+    ''' <summary>
+    ''' Exited can come before the last output lines are read, and Close drops those. WaitForExit()
+    ''' waits for both streams to end; it runs aside, as their lines are raised on the UI thread.
+    ''' </summary>
+    Private Sub WaitForOutputToEnd(proc As Process)
+        Dim drained = Task.Run(Sub() proc.WaitForExit())
+        Do Until drained.Wait(10)
+            Application.DoEvents()
+        Loop
     End Sub
 
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
@@ -174,10 +179,7 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
-                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
-                                    Do Until drained.Wait(10)
-                                        Application.DoEvents()
-                                    Loop
+                                    WaitForOutputToEnd(proc)
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -251,10 +253,7 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
-                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
-                                    Do Until drained.Wait(10)
-                                        Application.DoEvents()
-                                    Loop
+                                    WaitForOutputToEnd(proc)
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -332,10 +331,7 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
-                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
-                                    Do Until drained.Wait(10)
-                                        Application.DoEvents()
-                                    Loop
+                                    WaitForOutputToEnd(proc)
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
@@ -487,10 +483,7 @@ Public Class Form1
 
         AddHandler proc.Exited, Sub(source, ev)
 
-                                    Dim drained = Task.Run(Sub() proc.WaitForExit())
-                                    Do Until drained.Wait(10)
-                                        Application.DoEvents()
-                                    Loop
+                                    WaitForOutputToEnd(proc)
                                     proc.Close()
                                     If proc IsNot Nothing Then
                                         proc.Dispose()
